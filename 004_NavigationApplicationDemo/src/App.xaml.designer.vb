@@ -1,0 +1,20 @@
+'''<summary>
+'''App
+'''</summary>
+Partial Public Class App
+    Inherits System.Windows.Application
+
+    Private _contentLoaded As Boolean
+
+    '''<summary>
+    '''InitializeComponent
+    '''</summary>
+    <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Public Sub InitializeComponent()
+        If _contentLoaded Then
+            Return
+        End If
+        _contentLoaded = True
+        Global.System.Windows.Application.LoadComponent(Me, New Global.System.Uri("/NavigationApplicationDemo;component/App.xaml", Global.System.UriKind.Relative))
+    End Sub
+End Class

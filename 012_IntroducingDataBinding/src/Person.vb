@@ -1,0 +1,12 @@
+''' <summary>
+''' Represents a person.
+''' </summary>
+''' <summary>
+''' Person has no change notification, so property edits made after binding do not refresh bound
+''' controls.
+''' </summary>
+Public Class Person
+    Public Property FirstName As String
+    Public Property LastName As String
+    Public Property Age As Integer
+End Class

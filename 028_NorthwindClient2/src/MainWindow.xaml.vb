@@ -1,0 +1,65 @@
+Imports System.Data.Services.Client
+Imports System.Windows
+Imports System.Windows.Data
+Imports NorthwindClient2.NorthwindServiceReference
+Imports NorthwindClient2.NorthwindServiceReference.NorthwindModel
+
+Partial Public Class MainWindow
+    Inherits System.Windows.Window
+
+    Private CustomersViewSource As CollectionViewSource
+    Private CustomerOrdersViewSource As CollectionViewSource
+
+    ' Declare an instance of the Northwind data service.
+    Private northwind As NorthwindEntities
+
+    ' Declare a new query to use when retreiving data from the data service.
+    Private customersQuery As DataServiceQuery(Of Customer)
+
+    Private Sub Window_Loaded(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles MyBase.Loaded
+        ' Load data by running a query.
+        CustomersViewSource = _
+               CType(Me.FindResource("CustomersViewSource"), CollectionViewSource)
+
+        Try
+            ' Expanding Orders fetches each customer's orders in the same request, so the orders
+            ' view bound to the Orders path has rows to show.
+            customersQuery = northwind.Customers.Expand("Orders")
+            ' Execute runs the query synchronously on the UI thread.
+            CustomersViewSource.Source = customersQuery.Execute()
+        Catch ex As DataServiceQueryException
+            ' Handle the error that the service returns as appropriate for your application.
+            MessageBox.Show("The server returned the following error:" _
+                            + ex.InnerException.Message())
+        Catch ex As Exception
+            ' Handle the connection error as appropriate for your application.
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loaded fires after the constructor, so the context exists before the load queries it.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+
+        ' Instantiate the proxy to the Northwind data service.
+        northwind = New NorthwindEntities(New Uri("http://localhost:1443/NorthwindService.svc"))
+    End Sub
+
+    Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles SaveButton.Click
+        Try
+            ' Batch sends every pending change in one HTTP request instead of one request per
+            ' change.
+            northwind.SaveChanges(SaveChangesOptions.Batch)
+
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub AddButton_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles AddButton.Click
+        Dim view As BindingListCollectionView = CType(CustomerOrdersViewSource.View, BindingListCollectionView)
+        view.AddNew()
+        ' CommitNew ends add mode at once, so the new row behaves as a normal item in the view.
+        view.CommitNew()
+    End Sub
+End Class
