@@ -1,0 +1,13 @@
+Imports System.Data.Metadata.Edm
+Imports System.Data.Objects.DataClasses
+
+' The model's CLR types are mapped by attributes: the assembly names its schema and associations.
+<Assembly: EdmSchemaAttribute()>
+<Assembly: EdmRelationshipAttribute("NorthwindModel", "FK_Products_Categories", "Categories", RelationshipMultiplicity.ZeroOrOne, GetType(Category), "Products", RelationshipMultiplicity.Many, GetType(Product))>
+
+Partial Class NorthwindEntities
+    ' EF's schema resources and SQLite's integer keys under Mono (stubs/Ef4OnMono), before the first context.
+    Shared Sub New()
+        Ef4OnMono.EfOnMono.Install()
+    End Sub
+End Class
