@@ -92,10 +92,10 @@ Public Class MainPage
                 Dim newBk As New Book
                 newBk.DatePublished = Today
                 ' IndexOf returns -1 when no row is selected, so the new book goes first; with row
-                ' 2 selected it goes at index 3.
+                ' 2 selected it goes at index 3. The new book is then selected for editing.
                 Dim CurrentIndex As Integer = MyBooks.IndexOf(BooksGrid.SelectedItem)
                 MyBooks.Insert(CurrentIndex + 1, newBk)
-                BooksGrid.SelectedIndex = CurrentIndex
+                BooksGrid.SelectedIndex = CurrentIndex + 1
                 BooksGrid.BeginEdit()
             End If
         End If
