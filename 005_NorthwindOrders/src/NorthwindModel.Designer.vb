@@ -9,6 +9,8 @@ Imports System.Data.Objects
 Imports System.Data.Objects.DataClasses
 Imports System.Runtime.Serialization
 
+<Assembly: EdmSchemaAttribute()>
+
 #Region "Contexts"
 
 ''' <summary> 
