@@ -20,6 +20,8 @@ Partial Public Class MainWindow
         ' Load data by running a query.
         CustomersViewSource = _
                CType(Me.FindResource("CustomersViewSource"), CollectionViewSource)
+        CustomerOrdersViewSource = _
+               CType(Me.FindResource("CustomerOrdersViewSource"), CollectionViewSource)
 
         Try
             ' Expanding Orders fetches each customer's orders in the same request, so the orders
@@ -57,9 +59,44 @@ Partial Public Class MainWindow
     End Sub
 
     Private Sub AddButton_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles AddButton.Click
-        Dim view As BindingListCollectionView = CType(CustomerOrdersViewSource.View, BindingListCollectionView)
+        Dim view As ListCollectionView = CType(CustomerOrdersViewSource.View, ListCollectionView)
         view.AddNew()
         ' CommitNew ends add mode at once, so the new row behaves as a normal item in the view.
         view.CommitNew()
+    End Sub
+
+    Private Sub DelButton_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles DelButton.Click
+        Dim view As ListCollectionView = CType(CustomerOrdersViewSource.View, ListCollectionView)
+        ' CurrentPosition is -1 when no order is current; nothing is asked or removed then.
+        If view.CurrentPosition > -1 Then
+            If MessageBox.Show("Are you sure?", "", MessageBoxButton.YesNo) = MessageBoxResult.Yes Then
+                view.RemoveAt(view.CurrentPosition)
+            End If
+        End If
+    End Sub
+
+    Private Sub NextButton_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles NextButton.Click
+        ' Moving stops at the last order rather than past the list.
+        If CustomerOrdersViewSource.View.CurrentPosition < CType(CustomerOrdersViewSource.View, CollectionView).Count - 1 Then
+            CustomerOrdersViewSource.View.MoveCurrentToNext()
+        End If
+    End Sub
+
+    Private Sub PrevButton_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles PrevButton.Click
+        ' Position 0 is the first order, so moving back stops there rather than before the list.
+        If CustomerOrdersViewSource.View.CurrentPosition > 0 Then
+            CustomerOrdersViewSource.View.MoveCurrentToPrevious()
+        End If
+    End Sub
+
+    Private Sub DetailsButton_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles DetailsButton.Click
+        Dim currentOrder As Order = CType(CustomerOrdersViewSource.View.CurrentItem, Order)
+        If currentOrder IsNot Nothing Then
+            ' GetOrderDetails is a service operation; the relative URI is resolved against the
+            ' context's base address.
+            Dim details = northwind.Execute(Of Order_Detail)(New Uri("GetOrderDetails?OrderID=" & currentOrder.OrderID.ToString(), UriKind.Relative))
+            Dim detailsWindow As New ViewDetails(details.AsQueryable())
+            detailsWindow.Show()
+        End If
     End Sub
 End Class
