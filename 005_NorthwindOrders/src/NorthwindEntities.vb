@@ -1,8 +1,11 @@
-Partial Class NorthwindEntities
+Imports System.Data.Objects.DataClasses
 
-    ' Mono's System.Data.Entity needs EF's schema resources and SQLite's integer mapping before the first context.
+' The model's CLR types are mapped by attributes: the assembly names its schema.
+<Assembly: EdmSchemaAttribute()>
+
+Partial Class NorthwindEntities
+    ' EF's schema resources and SQLite's integer keys under Mono (stubs/Ef4OnMono), before the first context.
     Shared Sub New()
         Ef4OnMono.EfOnMono.Install()
     End Sub
-
 End Class

@@ -9,8 +9,6 @@ Imports System.Data.Objects
 Imports System.Data.Objects.DataClasses
 Imports System.Runtime.Serialization
 
-<Assembly: EdmSchemaAttribute()>
-
 #Region "Contexts"
 
 ''' <summary> 
