@@ -31,6 +31,11 @@ namespace IntelliTraceSampleApp {
                 base(a) {
         }
         
+        // The constructor shadowing MainWindow's own: makes a new window to wrap
+        public MainWindow_Accessor() : 
+                this(new PrivateObject(m_privateType.ReferencedType, new object[0])) {
+        }
+        
         // The backing type for the static shadow
         public static PrivateType ShadowedType {
             get {
