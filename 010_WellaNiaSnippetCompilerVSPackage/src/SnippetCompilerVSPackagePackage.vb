@@ -42,7 +42,7 @@ Public NotInheritable Class SnippetCompilerVSPackagePackage
         ' Instance 0 with create set to True: the one tool window is created on first request and
         ' reused after that.
         Dim window As ToolWindowPane = Me.FindToolWindow(GetType(MyToolWindow), 0, True)
-        If window Is Nothing Or window.Frame Is Nothing Then
+        If window Is Nothing OrElse window.Frame Is Nothing Then
             Throw New NotSupportedException(Resources.CanNotCreateWindow)
         End If
         ' The frame is shown through IVsWindowFrame, because ToolWindowPane.Frame is typed as
