@@ -267,6 +267,7 @@ namespace NorthwindDataService
                         case ODataBatchReaderState.Operation:
                             var operation = reader.CreateOperationRequestMessage();
                             var result = writer.CreateOperationResponseMessage();
+                            result.StatusCode = 200;
                             var id = operation.GetHeader("Content-ID");
                             if (id != null) result.SetHeader("Content-ID", id);
                             failed |= !Handle(operation, result, root, ids);
