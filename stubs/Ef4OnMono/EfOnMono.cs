@@ -7,7 +7,8 @@
 //  - answers AppDomain.ResourceResolve for EF's schema files (System.Data.Resources.*.xsd and the
 //    like) with the EntityFramework 6.4.4 assembly, which holds the same resources under the same
 //    names (Mono raises ResourceResolve when its own System.Data.Entity lacks them); that assembly
-//    is embedded in this one and loaded from memory, only to read its resources;
+//    is embedded in this one and loaded from memory for reflection only (its resources), so it
+//    never stands in for an assembly of the program that is also named EntityFramework (003);
 //  - makes every opened SQLite connection read INTEGER columns (SQLite's auto-numbered keys, which
 //    it returns as Int64) as Int32, so they fit the models' Int32 keys.
 using System;
@@ -51,7 +52,7 @@ namespace Ef4OnMono
             using (var bytes = new MemoryStream())
             {
                 stream.CopyTo(bytes);
-                return Assembly.Load(bytes.ToArray());
+                return Assembly.ReflectionOnlyLoad(bytes.ToArray());
             }
         }
 
