@@ -86,11 +86,16 @@ namespace NorthwindDataService
 
             if (method == "GET")
             {
-                if (key == null) WriteFeed(response, root, set, Feed(set, query));
-                else if (nav == null) WriteEntry(response, root, set, Find(set, key));
+                string expand;
+                var expanded = query.TryGetValue("$expand", out expand) ? expand.Split(',').Select(n => n.Trim()).ToList() : new List<string>();
+                var resultSet = nav == null ? set : nav.Target;
+                if (expanded.Any(n => !NorthwindModel.Navs.Any(x => x.Source == resultSet && x.Name == n)))
+                    throw new ServiceException(400, "$expand names no navigation property of " + resultSet + ": " + expand);
+                if (key == null) WriteFeed(response, root, set, Feed(set, query), expanded);
+                else if (nav == null) WriteEntry(response, root, set, Find(set, key), expanded);
                 else if (isLink) WriteLinks(response, root, nav, Navigate(set, key, nav));
-                else if (nav.FkOnSource) WriteEntry(response, root, nav.Target, Navigate(set, key, nav).FirstOrDefault() ?? Missing());
-                else WriteFeed(response, root, nav.Target, Navigate(set, key, nav));
+                else if (nav.FkOnSource) WriteEntry(response, root, nav.Target, Navigate(set, key, nav).FirstOrDefault() ?? Missing(), expanded);
+                else WriteFeed(response, root, nav.Target, Navigate(set, key, nav), expanded);
             }
             else if (method == "POST" && !isLink && (key == null || (nav != null && !nav.FkOnSource)))
             {
@@ -327,26 +332,27 @@ namespace NorthwindDataService
             return new Uri(root, set + "(" + literal + ")");
         }
 
-        static void WriteFeed(IODataResponseMessage response, Uri root, string set, List<Row> rows)
+        void WriteFeed(IODataResponseMessage response, Uri root, string set, List<Row> rows, List<string> expand = null)
         {
             var entitySet = NorthwindModel.Set(set);
             using (var messageWriter = Writer(response, root))
             {
                 var writer = messageWriter.CreateODataFeedWriter(entitySet, entitySet.ElementType);
                 writer.WriteStart(new ODataFeed { Id = new Uri(root, set).AbsoluteUri });
-                foreach (var row in rows) Write(writer, root, set, row);
+                foreach (var row in rows) Write(writer, root, set, row, expand);
                 writer.WriteEnd();
             }
         }
 
-        static void WriteEntry(IODataResponseMessage response, Uri root, string set, Row row)
+        void WriteEntry(IODataResponseMessage response, Uri root, string set, Row row, List<string> expand = null)
         {
             var entitySet = NorthwindModel.Set(set);
             using (var messageWriter = Writer(response, root))
-                Write(messageWriter.CreateODataEntryWriter(entitySet, entitySet.ElementType), root, set, row);
+                Write(messageWriter.CreateODataEntryWriter(entitySet, entitySet.ElementType), root, set, row, expand);
         }
 
-        static void Write(ODataWriter writer, Uri root, string set, Row row)
+        /// <summary>An entry with its navigation links; those named in expand hold the related entries inline.</summary>
+        void Write(ODataWriter writer, Uri root, string set, Row row, List<string> expand)
         {
             var url = EntryUrl(root, set, row);
             writer.WriteStart(new ODataEntry
@@ -358,6 +364,15 @@ namespace NorthwindDataService
             foreach (var nav in NorthwindModel.Navs.Where(n => n.Source == set))
             {
                 writer.WriteStart(new ODataNavigationLink { Name = nav.Name, IsCollection = !nav.FkOnSource, Url = new Uri(url.AbsoluteUri + "/" + nav.Name) });
+                if (expand != null && expand.Contains(nav.Name))
+                {
+                    var key = NorthwindModel.Set(set).ElementType.Key().Select(k => new KeyValuePair<string, object>(k.Name, row[k.Name])).ToList();
+                    var related = Navigate(set, key, nav);
+                    if (!nav.FkOnSource) writer.WriteStart(new ODataFeed { Id = url.AbsoluteUri + "/" + nav.Name });
+                    foreach (var other in related) Write(writer, root, nav.Target, other, null);
+                    if (nav.FkOnSource && related.Count == 0) writer.WriteStart((ODataEntry)null);
+                    if (!nav.FkOnSource || related.Count == 0) writer.WriteEnd();
+                }
                 writer.WriteEnd();
             }
             writer.WriteEnd();
