@@ -47,7 +47,7 @@ namespace NorthwindDataService
             }
             catch (Exception e)
             {
-                var status = e is ServiceException ? ((ServiceException)e).Status : e is ODataException ? 400 : 500;
+                var status = e is ServiceException ? ((ServiceException)e).Status : e is ODataUnrecognizedPathException ? 404 : e is ODataException ? 400 : 500;
                 Console.Error.WriteLine(status == 500 ? e.ToString() : e.Message);
                 response.StatusCode = status;
                 using (var writer = Writer(response, root))
@@ -74,6 +74,7 @@ namespace NorthwindDataService
                 WriteFeed(response, root, "Order_Details", store.Select("Order_Details", "[OrderID] = @p0", lines));
                 return;
             }
+            if (!(path[0] is EntitySetSegment)) throw new ServiceException(501, "This path is not supported: " + url);
             var set = ((EntitySetSegment)path[0]).EntitySet.Name;
             var key = path.Count > 1 && path[1] is KeySegment ? ((KeySegment)path[1]).Keys.ToList() : null;
             var navSegment = path.Count > 2 ? path[2] : null;
