@@ -27,8 +27,9 @@ Partial Public Class MainWindow
             ' Expanding Orders fetches each customer's orders in the same request, so the orders
             ' view bound to the Orders path has rows to show.
             customersQuery = northwind.Customers.Expand("Orders")
-            ' Execute runs the query synchronously on the UI thread.
-            CustomersViewSource.Source = customersQuery.Execute()
+            ' Loading into a DataServiceCollection runs the query synchronously on the UI thread and has
+            ' the context track the customers and their orders, so Add, Delete and edits reach Save.
+            CustomersViewSource.Source = New DataServiceCollection(Of Customer)(customersQuery)
         Catch ex As DataServiceQueryException
             ' Handle the error that the service returns as appropriate for your application.
             MessageBox.Show("The server returned the following error:" _
