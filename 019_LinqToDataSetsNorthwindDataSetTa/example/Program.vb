@@ -1,13 +1,9 @@
 ' Example for the LinqToDataSets library: fills Order Details through Order_DetailsTableAdapter,
 ' queries them with LINQ to DataSet, changes a row, inserts a row and deletes it again, saving each
-' change with the adapter's Update. Start the SQL Server stand-in first (see README); an optional
-' argument replaces the connection string of the library's settings.
+' change with the adapter's Update. Start the SQL Server stand-in first (see README).
 Module Program
 
-    Sub Main(ByVal args() As String)
-        If args.Length > 0 Then
-            Global.LinqToDataSets.NorthwindDataSetTableAdapters.My.MySettings.Default("NorthwindConnectionString") = args(0)
-        End If
+    Sub Main()
         Dim adapter As New Order_DetailsTableAdapter()
         Dim northwind As New NorthwindDataSet()
         Dim details = northwind.Order_Details

@@ -7,14 +7,16 @@ Imports LinqToDataSets.NorthwindDataSetTableAdapters
 Imports Microsoft.VisualStudio.TestTools.UnitTesting
 
 ' Order_DetailsTableAdapter against the SQL Server stand-in (stubs/TdsServer), started for each test
-' on a fresh copy of the Northwind database, which the tests read directly with SQLite.
+' on a free port and a fresh copy of the Northwind database, which the tests read directly with SQLite.
 <TestClass>
 Public Class OrderDetailsTableAdapterTests
 
     Private ReadOnly folder As String = Path.GetDirectoryName(GetType(OrderDetailsTableAdapterTests).Assembly.Location)
     Private server As Process
     Private database As String
+    Private port As String
     Private connectionString As String
+    Private exampleFolder As String
 
     <TestInitialize>
     Public Sub StartServer()
@@ -25,10 +27,10 @@ Public Class OrderDetailsTableAdapterTests
         File.Copy(Path.Combine(folder, "northwind.db"), database)
         server = StartMono("TdsServer.exe", "0 """ & database & """")
         Dim line = server.StandardOutput.ReadLine()
-        Dim port = Regex.Match(If(line, ""), "127\.0\.0\.1:(\d+)")
-        If Not port.Success Then Assert.Fail("stand-in did not start: " & line & server.StandardError.ReadToEnd())
-        connectionString = "Data Source=127.0.0.1," & port.Groups(1).Value & ";Initial Catalog=Northwind;User ID=northwind;Password=northwind"
-        Global.LinqToDataSets.NorthwindDataSetTableAdapters.My.MySettings.Default("NorthwindConnectionString") = connectionString
+        Dim listening = Regex.Match(If(line, ""), "127\.0\.0\.1:(\d+)")
+        If Not listening.Success Then Assert.Fail("stand-in did not start: " & line & server.StandardError.ReadToEnd())
+        port = listening.Groups(1).Value
+        connectionString = "Data Source=127.0.0.1," & port & ";Initial Catalog=Northwind;User ID=northwind;Password=northwind"
     End Sub
 
     <TestCleanup>
@@ -39,6 +41,7 @@ Public Class OrderDetailsTableAdapterTests
             server.WaitForExit()
         End If
         If database IsNot Nothing Then File.Delete(database)
+        If exampleFolder IsNot Nothing Then Directory.Delete(exampleFolder, True)
     End Sub
 
     <TestMethod>
@@ -46,7 +49,16 @@ Public Class OrderDetailsTableAdapterTests
         Dim countBefore = CLng(Scalar("SELECT COUNT(*) FROM [Order Details]"))
         ' The example raises the quantity of the largest detail with quantity >= 20
         Dim largest = Scalar("SELECT OrderID || ' product ' || ProductID || ': quantity ' || (Quantity + 1) FROM [Order Details] WHERE Quantity >= 20 ORDER BY UnitPrice * Quantity DESC LIMIT 1")
-        Dim example = StartMono("LinqToDataSetsExample.exe", """" & connectionString & """")
+        ' A copy of the example whose config (the library's App.config) names the stand-in's port
+        exampleFolder = Path.Combine(Path.GetTempPath(), "example-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(exampleFolder)
+        For Each name In {"LinqToDataSetsExample.exe", "LinqToDataSetsNorthwindDataSetTa.dll"}
+            File.Copy(Path.Combine(folder, name), Path.Combine(exampleFolder, name))
+        Next
+        Dim config = File.ReadAllText(Path.Combine(folder, "LinqToDataSetsExample.exe.config"))
+        StringAssert.Contains(config, "127.0.0.1,14330;")
+        File.WriteAllText(Path.Combine(exampleFolder, "LinqToDataSetsExample.exe.config"), config.Replace("127.0.0.1,14330;", "127.0.0.1," & port & ";"))
+        Dim example = StartMono(Path.Combine(exampleFolder, "LinqToDataSetsExample.exe"), "")
         Dim output = example.StandardOutput.ReadToEnd()
         Assert.IsTrue(example.WaitForExit(60000))
         Assert.AreEqual(0, example.ExitCode, output & example.StandardError.ReadToEnd())
@@ -65,7 +77,7 @@ Public Class OrderDetailsTableAdapterTests
 
     <TestMethod>
     Public Sub FillDropsRowsGoneFromTheDatabaseOnlyWhenClearBeforeFill()
-        Dim adapter As New Order_DetailsTableAdapter()
+        Dim adapter As New StandInAdapter(connectionString)
         Dim details As New NorthwindDataSet.Order_DetailsDataTable()
         Dim count = adapter.Fill(details)
         Assert.AreEqual(Scalar("SELECT COUNT(*) FROM [Order Details]"), CLng(count))
@@ -84,7 +96,7 @@ Public Class OrderDetailsTableAdapterTests
 
     <TestMethod>
     Public Sub SavingRowsChangedMeanwhileInTheDatabaseReportsConcurrencyViolations()
-        Dim adapter As New Order_DetailsTableAdapter()
+        Dim adapter As New StandInAdapter(connectionString)
         Dim details = adapter.GetData()
         Scalar("UPDATE [Order Details] SET Quantity = 40 WHERE OrderID = 10278 AND ProductID = 4")
         Scalar("UPDATE [Order Details] SET Discount = 0.1 WHERE OrderID = 10278 AND ProductID = 12")
@@ -98,6 +110,16 @@ Public Class OrderDetailsTableAdapterTests
         Assert.ThrowsExactly(Of DBConcurrencyException)(Function() adapter.Update(details))
         Assert.AreEqual(1L, Scalar("SELECT COUNT(*) FROM [Order Details] WHERE OrderID = 10278 AND ProductID = 12"))
     End Sub
+
+    ' The adapter on the stand-in's port (the test host's settings can't be configured under Mono: it has
+    ' no entry assembly, whose .config Mono's settings provider reads). Its commands share one connection.
+    Private Class StandInAdapter
+        Inherits Order_DetailsTableAdapter
+
+        Public Sub New(ByVal connectionString As String)
+            CommandCollection(0).Connection.ConnectionString = connectionString
+        End Sub
+    End Class
 
     Private Function StartMono(ByVal exe As String, ByVal arguments As String) As Process
         Dim start As New ProcessStartInfo("mono", """" & Path.Combine(folder, exe) & """ " & arguments) With {

@@ -5,9 +5,8 @@ Namespace My
     
     '''<summary>
     '''The library's settings: the Northwind connection string the table adapters use (see App.config).
-    '''Public, so that a program using the library can point it at another server.
     '''</summary>
-    Partial Public NotInheritable Class MySettings
+    Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
         
         Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()),MySettings)
