@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Runtime.InteropServices
 Imports Microsoft.VisualStudio.TestTools.UnitTesting
 Imports NorthwindOrders
 
@@ -11,15 +10,10 @@ Public Class OrdersDomainServiceTests
 
     <TestInitialize()>
     Public Sub UseACopyOfTheDatabase()
-        If RuntimeInformation.ProcessArchitecture <> Architecture.X64 Then
-            Dim reason = "Skipped: SQLite.Interop.dll (System.Data.SQLite 1.0.115.5) exists for x86_64 only, this is " & RuntimeInformation.ProcessArchitecture.ToString()
-            Console.WriteLine(reason)
-            Assert.Inconclusive(reason)
-        End If
+        RequireSQLite()
         dataDirectory = Path.Combine(Path.GetTempPath(), "northwind-" & Path.GetRandomFileName())
         Directory.CreateDirectory(dataDirectory)
-        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(OrdersDomainServiceTests).Assembly.Location), "northwind.db"),
-                  Path.Combine(dataDirectory, "northwind.db"))
+        File.Copy(Path.Combine(TestDir, "northwind.db"), Path.Combine(dataDirectory, "northwind.db"))
         AppDomain.CurrentDomain.SetData("DataDirectory", dataDirectory)
     End Sub
 
