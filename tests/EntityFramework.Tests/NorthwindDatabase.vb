@@ -1,3 +1,4 @@
+Imports System.Data.SQLite
 Imports System.Diagnostics
 Imports System.IO
 Imports System.Runtime.InteropServices
@@ -22,6 +23,19 @@ Friend Module NorthwindDatabase
         Dim copy = Path.Combine(Path.GetTempPath(), "northwind-" & Path.GetRandomFileName() & ".db")
         File.Copy(Path.Combine(TestDir, "northwind.db"), copy)
         Return copy
+    End Function
+
+    ''' <summary>The first column of the first row a statement gives on a database file (@p0, @p1, ... take the values).</summary>
+    Friend Function Scalar(databaseFile As String, sql As String, ParamArray values() As Object) As Object
+        Using connection As New SQLiteConnection("Data Source=" & databaseFile)
+            connection.Open()
+            Using command As New SQLiteCommand(sql, connection)
+                For i = 0 To values.Length - 1
+                    command.Parameters.AddWithValue("@p" & i, values(i))
+                Next
+                Return command.ExecuteScalar()
+            End Using
+        End Using
     End Function
 
     Friend Function EntityConnectionString(model As String, databaseFile As String) As String

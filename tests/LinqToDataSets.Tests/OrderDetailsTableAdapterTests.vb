@@ -1,7 +1,5 @@
-Imports System.Data.SQLite
 Imports System.Data.SqlClient
 Imports System.IO
-Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
 Imports LinqToDataSets.NorthwindDataSetTableAdapters
 Imports Microsoft.VisualStudio.TestTools.UnitTesting
@@ -11,7 +9,6 @@ Imports Microsoft.VisualStudio.TestTools.UnitTesting
 <TestClass>
 Public Class OrderDetailsTableAdapterTests
 
-    Private ReadOnly folder As String = Path.GetDirectoryName(GetType(OrderDetailsTableAdapterTests).Assembly.Location)
     Private server As Process
     Private database As String
     Private port As String
@@ -20,11 +17,8 @@ Public Class OrderDetailsTableAdapterTests
 
     <TestInitialize>
     Public Sub StartServer()
-        If RuntimeInformation.OSArchitecture <> Architecture.X64 Then
-            Assert.Inconclusive("SQLite's native interop is built for x86_64 only; this machine is " & RuntimeInformation.OSArchitecture.ToString())
-        End If
-        database = Path.Combine(Path.GetTempPath(), "northwind-" & Guid.NewGuid().ToString("N") & ".db")
-        File.Copy(Path.Combine(folder, "northwind.db"), database)
+        RequireSQLite()
+        database = CopyOfDatabase()
         server = StartMono("TdsServer.exe", "0 """ & database & """")
         Dim line = server.StandardOutput.ReadLine()
         Dim listening = Regex.Match(If(line, ""), "127\.0\.0\.1:(\d+)")
@@ -53,9 +47,9 @@ Public Class OrderDetailsTableAdapterTests
         exampleFolder = Path.Combine(Path.GetTempPath(), "example-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(exampleFolder)
         For Each name In {"LinqToDataSetsExample.exe", "LinqToDataSetsNorthwindDataSetTa.dll"}
-            File.Copy(Path.Combine(folder, name), Path.Combine(exampleFolder, name))
+            File.Copy(Path.Combine(TestDir, name), Path.Combine(exampleFolder, name))
         Next
-        Dim config = File.ReadAllText(Path.Combine(folder, "LinqToDataSetsExample.exe.config"))
+        Dim config = File.ReadAllText(Path.Combine(TestDir, "LinqToDataSetsExample.exe.config"))
         StringAssert.Contains(config, "127.0.0.1,14330;")
         File.WriteAllText(Path.Combine(exampleFolder, "LinqToDataSetsExample.exe.config"), config.Replace("127.0.0.1,14330;", "127.0.0.1," & port & ";"))
         Dim example = StartMono(Path.Combine(exampleFolder, "LinqToDataSetsExample.exe"), "")
@@ -122,18 +116,13 @@ Public Class OrderDetailsTableAdapterTests
     End Class
 
     Private Function StartMono(ByVal exe As String, ByVal arguments As String) As Process
-        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(folder, exe) & """ " & arguments) With {
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(TestDir, exe) & """ " & arguments) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Return Process.Start(start)
     End Function
 
     Private Function Scalar(ByVal sql As String) As Object
-        Using connection As New SQLiteConnection("Data Source=" & database)
-            connection.Open()
-            Using command As New SQLiteCommand(sql, connection)
-                Return command.ExecuteScalar()
-            End Using
-        End Using
+        Return NorthwindDatabase.Scalar(database, sql)
     End Function
 
 End Class

@@ -2,7 +2,6 @@ Imports System.Data.SQLite
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Runtime.InteropServices
 Imports System.Threading
 Imports Microsoft.VisualStudio.TestTools.UnitTesting
 
@@ -14,14 +13,12 @@ Class NorthwindService
 
     Private ReadOnly process As Process
     Private ReadOnly log As New Text.StringBuilder()
-    Public ReadOnly Database As String = Path.Combine(Path.GetTempPath(), "northwind-" & Guid.NewGuid().ToString("N") & ".db")
+    Public ReadOnly Database As String
     Public ReadOnly Port As Integer
 
     ''' <summary>Starts the stand-in on the given port, or on a free one.</summary>
     Sub New(Optional port As Integer = 0)
-        If RuntimeInformation.ProcessArchitecture <> Architecture.X64 Then
-            Assert.Inconclusive("SQLite's native interop is built for x86_64 only; this machine is " & RuntimeInformation.ProcessArchitecture.ToString())
-        End If
+        RequireSQLite()
         If port = 0 Then
             Dim probe As New TcpListener(IPAddress.Loopback, 0)
             probe.Start()
@@ -30,7 +27,7 @@ Class NorthwindService
         End If
         Me.Port = port
         Dim dir = AppDomain.CurrentDomain.BaseDirectory
-        File.Copy(Path.Combine(dir, "northwind.db"), Database)
+        Database = CopyOfDatabase()
         Dim psi As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" {2}", Path.Combine(dir, "NorthwindDataService.exe"), Database, port)) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .WorkingDirectory = dir}
         Dim listening As New ManualResetEvent(False)
@@ -69,15 +66,7 @@ Class NorthwindService
 
     ''' <summary>The first column of the first row a query gives on the stand-in's database.</summary>
     Function Scalar(sql As String, ParamArray values() As Object) As Object
-        Using connection As New SQLiteConnection("Data Source=" & Database)
-            connection.Open()
-            Using command As New SQLiteCommand(sql, connection)
-                For i = 0 To values.Length - 1
-                    command.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                Return command.ExecuteScalar()
-            End Using
-        End Using
+        Return NorthwindDatabase.Scalar(Database, sql, values)
     End Function
 
     Sub Dispose() Implements IDisposable.Dispose
