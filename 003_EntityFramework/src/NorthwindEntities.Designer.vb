@@ -395,7 +395,7 @@ Partial Public Class Product
     End Property
     Private _Discontinued As Boolean
     Private Sub OnDiscontinuedChanging(ByVal value As Boolean)
-        If value Then
+        If value AndAlso Me.EntityState = Global.System.Data.EntityState.Added Then
             Throw New ArgumentException("Although supported, please avoid adding discontinued products if they are new additions")
         End If
     End Sub

@@ -16,9 +16,6 @@ Public Class EntityModelRulesTests
 
         Dim product = Northwind.Product.CreateProduct(1, "Chai", False)
         Assert.ThrowsExactly(Of ConstraintException)(Sub() product.ProductName = Nothing)
-        ' New products may not be marked discontinued.
-        Assert.ThrowsExactly(Of ArgumentException)(Sub() product.Discontinued = True)
-        Assert.IsFalse(product.Discontinued)
     End Sub
 
     <TestMethod>
@@ -45,6 +42,9 @@ Public Class EntityModelRulesTests
                 seafood.Products.Add(Northwind.Product.CreateProduct(10, "Ikura", False))
                 context.AddToCategories(seafood)
                 Assert.AreEqual(EntityState.Added, seafood.EntityState)
+                ' A product being added may not be marked discontinued; an existing one may.
+                Assert.ThrowsExactly(Of ArgumentException)(Sub() seafood.Products.Single().Discontinued = True)
+                context.Products.Single(Function(p) p.ProductID = 1).Discontinued = True
                 context.SaveChanges()
                 Assert.AreEqual(EntityState.Unchanged, seafood.EntityState)
             End Using
@@ -52,6 +52,7 @@ Public Class EntityModelRulesTests
                 Dim saved = context.Categories.Include("Products").Single(Function(c) c.CategoryID = 8)
                 Assert.AreEqual("Seafood", saved.CategoryName)
                 Assert.AreEqual("Ikura", saved.Products.Single().ProductName)
+                Assert.IsTrue(context.Products.Single(Function(p) p.ProductID = 1).Discontinued)
             End Using
         Finally
             IO.File.Delete(databaseFile)
