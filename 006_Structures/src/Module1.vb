@@ -20,7 +20,7 @@ Module Module1
 
     Private Sub ShowOrderInfo(ByVal orderInstance As Order)
         Console.WriteLine("Order info:")
-        Debug.WriteLine("ID: {0}, Date received: {1}", orderInstance.OrderID, orderInstance.OrderDate)
+        Console.WriteLine("ID: {0}, Date received: {1}", orderInstance.OrderID, orderInstance.OrderDate)
         Console.ReadLine()
 
     End Sub

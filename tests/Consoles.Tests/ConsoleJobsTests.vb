@@ -16,7 +16,13 @@ Public Class ConsoleJobsTests
 
     <TestMethod>
     Public Sub Structures_CountsConstructedOrdersAndShowsOrderInfo()
-        ExpectLinesThenEnter(Start("Structures.exe"), "2", "Order info:")
+        Using p = Start("Structures.exe")
+            CollectionAssert.AreEqual({"2", "Order info:"}, {p.StandardOutput.ReadLine(), p.StandardOutput.ReadLine()})
+            Assert.IsFalse(p.WaitForExit(500), "the program should wait for Enter")
+            p.StandardInput.WriteLine()
+            Assert.IsTrue(p.WaitForExit(20000))
+            StringAssert.StartsWith(p.StandardOutput.ReadToEnd(), "ID: 1, Date received: ")
+        End Using
     End Sub
 
     <TestMethod>
