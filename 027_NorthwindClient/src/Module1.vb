@@ -38,7 +38,7 @@ Module Module1
             Console.ReadLine()
 
             'demonstrates ADO.NET Data Services query interception feature
-            northwind = Nothing
+            northwind = New NorthwindEntities(northwind.BaseUri)
             Dim restrictedOrderQuery = From ord In northwind.Orders _
                                        Where ord.Customer.CustomerID = "ALFKI" _
                                        Select ord
@@ -51,6 +51,8 @@ Module Module1
             Console.ReadLine()
 
         Catch ex As Exception
+
+            Console.WriteLine(ex.Message)
 
         End Try
 
@@ -78,6 +80,9 @@ Module Module1
         order.ShipName = "Second"
         order.ShipCity = "Cremona"
         order.ShipCountry = "Italy"
+
+        'mark the order as changed, so that SaveChanges sends the update
+        northwind.UpdateObject(order)
 
     End Sub
 

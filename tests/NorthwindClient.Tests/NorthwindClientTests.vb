@@ -14,10 +14,8 @@ Public Class NorthwindClientTests
     <TestMethod>
     Public Sub ClientAddsUpdatesAndDeletesAnOrder()
         Using service As New NorthwindService(1443)
-            Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NorthwindClient.exe") & """") With {
-                .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
             Dim orderId As Integer
-            Using client = Process.Start(psi)
+            Using client = StartClient()
                 Dim added = Regex.Match(client.StandardOutput.ReadLine(), "^Added new order: (\d+)$")
                 Assert.IsTrue(added.Success, "first line: " & added.Value & vbLf & service.Requests)
                 orderId = Integer.Parse(added.Groups(1).Value)
@@ -28,6 +26,7 @@ Public Class NorthwindClientTests
                 client.StandardInput.WriteLine()
                 Assert.IsTrue(client.WaitForExit(20000), "the program should end after Enter")
                 Assert.AreEqual(0, client.ExitCode, client.StandardError.ReadToEnd())
+                Assert.AreEqual("", client.StandardOutput.ReadToEnd(), "no error after Enter")
             End Using
             ' The order was stored (numbered by the service), then deleted by the batch save.
             StringAssert.Contains(service.Requests, "POST " & service.Root.ToString() & "/Orders -> 201")
@@ -36,6 +35,26 @@ Public Class NorthwindClientTests
             Assert.AreEqual(6L, CLng(service.Scalar("SELECT COUNT(*) FROM Orders")), "the seeded orders stay")
         End Using
     End Sub
+
+    ''' <summary>When the service refuses the batch save, 027 says so and the order stays.</summary>
+    <TestMethod>
+    Public Sub ClientReportsASaveTheServiceRefuses()
+        Using service As New NorthwindService(1443)
+            service.Scalar("CREATE TRIGGER KeepOrders BEFORE DELETE ON Orders BEGIN SELECT RAISE(ABORT, 'orders are kept'); END")
+            Using client = StartClient()
+                Dim lines = Enumerable.Range(0, 4).Select(Function(i) client.StandardOutput.ReadLine()).ToArray()
+                Assert.AreEqual("Order deleted", lines(2))
+                Assert.IsFalse(String.IsNullOrEmpty(lines(3)), "the failed save should be reported")
+                Assert.IsTrue(client.WaitForExit(20000))
+            End Using
+            Assert.AreEqual(7L, CLng(service.Scalar("SELECT COUNT(*) FROM Orders")))
+        End Using
+    End Sub
+
+    Private Shared Function StartClient() As Process
+        Return Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NorthwindClient.exe") & """") With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True})
+    End Function
 
     <TestMethod>
     Public Sub KeyQueryFindsTheCustomerAndFailsForAMissingKey()
