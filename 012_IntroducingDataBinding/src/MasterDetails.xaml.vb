@@ -49,7 +49,7 @@ Partial Public Class MasterDetails
         Try
             Me.northwindContext.SaveChanges()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

@@ -36,6 +36,7 @@ Partial Public Class MainWindow
                             + ex.InnerException.Message())
         Catch ex As Exception
             ' Handle the connection error as appropriate for your application.
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -56,6 +57,7 @@ Partial Public Class MainWindow
             northwind.SaveChanges(SaveChangesOptions.Batch)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

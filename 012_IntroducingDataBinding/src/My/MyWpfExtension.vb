@@ -94,7 +94,12 @@ Namespace My
                     ' The type is recorded before construction so a re-entrant call from the
                     ' constructor finds it.
                     s_WindowBeingCreated.Add(GetType(T), Nothing)
-                    Return New T()
+                    Try
+                        Return New T()
+                    Finally
+                        ' Once constructed, the type may be created again after its reference is disposed.
+                        s_WindowBeingCreated.Remove(GetType(T))
+                    End Try
                 Else
                     Return instance
                 End If
