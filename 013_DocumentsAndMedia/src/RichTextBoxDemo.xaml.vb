@@ -8,7 +8,7 @@ Partial Public Class RichTextBoxDemo : Inherits Window
             ' The range spans the whole document, so loading replaces all existing content.
             Dim myTextRange As TextRange = New TextRange(RichTextBox1.Document.ContentStart, RichTextBox1.Document.ContentEnd)
             Using fileStream As FileStream = New FileStream(fileName, FileMode.OpenOrCreate)
-                myTextRange.Load(fileStream, DataFormats.Text)
+                myTextRange.Load(fileStream, DataFormats.Xaml)
             End Using
         End If
     End Sub

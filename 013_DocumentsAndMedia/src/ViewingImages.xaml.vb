@@ -7,7 +7,7 @@ Partial Public Class ViewingImages : Inherits Window
         Dim bi As BitmapImage = New BitmapImage()
         ' BitmapImage properties take effect only when set between BeginInit and EndInit.
         bi.BeginInit()
-        bi.BaseUri = New Uri("MyPicture.jpg")
+        bi.UriSource = New Uri(fileName, UriKind.RelativeOrAbsolute)
         bi.EndInit()
         ' Set the image as the source for Image1.
         Image1.Source = bi

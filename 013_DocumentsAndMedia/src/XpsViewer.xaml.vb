@@ -9,7 +9,7 @@ Partial Public Class XpsViewer
         Dim fileName As String = "C:\MyTestDoc.xps"
 
         ' Open the Xps file.
-        Dim myXpsDocument As XpsDocument = New XpsDocument(fileName, IO.FileAccess.ReadWrite)
+        Dim myXpsDocument As XpsDocument = New XpsDocument(fileName, IO.FileAccess.Read)
 
         ' Display the contents of the package in the viewer control.
         Me.DocumentViewer1.Document = myXpsDocument.GetFixedDocumentSequence()
