@@ -13,8 +13,7 @@ Public Class MyControl
     End Sub
 
     Private Sub button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles button1.Click
-        ' Any exception, such as an unknown language name, is swallowed and the list keeps its
-        ' previous contents.
+        ' Any exception, such as an unknown language name, replaces the list with its message.
         Try
             If Not String.IsNullOrEmpty(CodeTextBox.Text) Then
                 ' The item's text is used as the CodeDOM language name, so each ComboBoxItem
@@ -23,6 +22,7 @@ Public Class MyControl
             End If
 
         Catch ex As Exception
+            ErrorsListBox.ItemsSource = {ex.Message}
         End Try
     End Sub
 

@@ -30,9 +30,10 @@ Public Class MainPage
         Try
             Dim doc As XDocument
             Using store As IsolatedStorageFile = IsolatedStorageFile.GetUserStoreForApplication()
-                Dim data As IsolatedStorageFileStream = store.OpenFile("Books.xml", IO.FileMode.Open)
-                doc = XDocument.Load(data)
-                data.Close()
+                Using data As IsolatedStorageFileStream = store.OpenFile("Books.xml", IO.FileMode.Open)
+                    doc = XDocument.Load(data)
+                    data.Close()
+                End Using
             End Using
 
             ' The query is deferred. It runs when BooksCollection enumerates it below, still
@@ -70,9 +71,10 @@ Public Class MainPage
                     </Books>
         Using store As IsolatedStorageFile = IsolatedStorageFile.GetUserStoreForApplication()
             ' Create truncates the old file, so a shorter list leaves no stale data behind.
-            Dim data As IsolatedStorageFileStream = store.OpenFile("Books.xml", IO.FileMode.Create)
-            Books.Save(data)
-            data.Close()
+            Using data As IsolatedStorageFileStream = store.OpenFile("Books.xml", IO.FileMode.Create)
+                Books.Save(data)
+                data.Close()
+            End Using
         End Using
 
     End Sub
