@@ -42,9 +42,8 @@ namespace WindowsFormsDemo
             get { return _CustomerID; }
             set
             {
-                // Null and the empty string count as equal here, so switching between them raises
-                // no change events.
-                if ((_CustomerID ?? "") != (value ?? ""))
+                // Assigning the value the key already holds raises no change events.
+                if (_CustomerID != value)
                 {
                     // The changing report must come before the field is written and the changed
                     // report after it, so change tracking records the original value.

@@ -119,9 +119,8 @@ namespace IntelliTraceSampleApp.My {
                 object staticAsObj = m_privateType.GetStaticField("s_Computer");
                 
                 // Upcast the object if necessary
-                Type typeStaticAsObj = typeof(global::IntelliTraceSampleApp.My.MyProject.ThreadSafeObjectProvider<global::Microsoft.VisualBasic.Devices.Computer>);
-                // The provider's real type is not a BaseShadow, so this branch is skipped and the
-                // cast below gets the raw provider object, not a shadow.
+                Type typeStaticAsObj = typeof(MyProject_Accessor.ThreadSafeObjectProvider<global::Microsoft.VisualBasic.Devices.Computer>);
+                // The provider's shadow type is a BaseShadow, so the raw provider is wrapped in it.
                 if (typeStaticAsObj.IsSubclassOf(typeof(BaseShadow))) {
                     System.Reflection.MethodInfo attachShadow = typeStaticAsObj.GetMethod("AttachShadow");
                     staticAsObj = attachShadow.Invoke(null, new object[] {
@@ -151,9 +150,8 @@ namespace IntelliTraceSampleApp.My {
                 object staticAsObj = m_privateType.GetStaticField("s_User");
                 
                 // Upcast the object if necessary
-                Type typeStaticAsObj = typeof(global::IntelliTraceSampleApp.My.MyProject.ThreadSafeObjectProvider<global::Microsoft.VisualBasic.ApplicationServices.User>);
-                // Same as s_Computer: the real provider type is not a BaseShadow, so this branch
-                // is skipped and the raw provider reaches the cast below.
+                Type typeStaticAsObj = typeof(MyProject_Accessor.ThreadSafeObjectProvider<global::Microsoft.VisualBasic.ApplicationServices.User>);
+                // Same as s_Computer: the raw provider is wrapped in its shadow type.
                 if (typeStaticAsObj.IsSubclassOf(typeof(BaseShadow))) {
                     System.Reflection.MethodInfo attachShadow = typeStaticAsObj.GetMethod("AttachShadow");
                     staticAsObj = attachShadow.Invoke(null, new object[] {
@@ -183,9 +181,8 @@ namespace IntelliTraceSampleApp.My {
                 object staticAsObj = m_privateType.GetStaticField("s_Windows");
                 
                 // Upcast the object if necessary
-                Type typeStaticAsObj = typeof(global::IntelliTraceSampleApp.My.MyProject.ThreadSafeObjectProvider<global::IntelliTraceSampleApp.My.MyWpfExtension.MyWindows>);
-                // Same as s_Computer: the real provider type is not a BaseShadow, so this branch
-                // is skipped and the raw provider reaches the cast below.
+                Type typeStaticAsObj = typeof(MyProject_Accessor.ThreadSafeObjectProvider<MyWindows>);
+                // Same as s_Computer: the raw provider is wrapped in its shadow type.
                 if (typeStaticAsObj.IsSubclassOf(typeof(BaseShadow))) {
                     System.Reflection.MethodInfo attachShadow = typeStaticAsObj.GetMethod("AttachShadow");
                     staticAsObj = attachShadow.Invoke(null, new object[] {
@@ -215,9 +212,8 @@ namespace IntelliTraceSampleApp.My {
                 object staticAsObj = m_privateType.GetStaticField("s_Log");
                 
                 // Upcast the object if necessary
-                Type typeStaticAsObj = typeof(global::IntelliTraceSampleApp.My.MyProject.ThreadSafeObjectProvider<global::Microsoft.VisualBasic.Logging.Log>);
-                // Same as s_Computer: the real provider type is not a BaseShadow, so this branch
-                // is skipped and the raw provider reaches the cast below.
+                Type typeStaticAsObj = typeof(MyProject_Accessor.ThreadSafeObjectProvider<global::Microsoft.VisualBasic.Logging.Log>);
+                // Same as s_Computer: the raw provider is wrapped in its shadow type.
                 if (typeStaticAsObj.IsSubclassOf(typeof(BaseShadow))) {
                     System.Reflection.MethodInfo attachShadow = typeStaticAsObj.GetMethod("AttachShadow");
                     staticAsObj = attachShadow.Invoke(null, new object[] {
