@@ -32,7 +32,6 @@ Public Class MainPage
             Using store As IsolatedStorageFile = IsolatedStorageFile.GetUserStoreForApplication()
                 Using data As IsolatedStorageFileStream = store.OpenFile("Books.xml", IO.FileMode.Open)
                     doc = XDocument.Load(data)
-                    data.Close()
                 End Using
             End Using
 
@@ -73,7 +72,6 @@ Public Class MainPage
             ' Create truncates the old file, so a shorter list leaves no stale data behind.
             Using data As IsolatedStorageFileStream = store.OpenFile("Books.xml", IO.FileMode.Create)
                 Books.Save(data)
-                data.Close()
             End Using
         End Using
 
