@@ -20,7 +20,8 @@ Public Class ConsoleJobsTests
             CollectionAssert.AreEqual({"2", "Order info:"}, {p.StandardOutput.ReadLine(), p.StandardOutput.ReadLine()})
             Assert.IsFalse(p.WaitForExit(500), "the program should wait for Enter")
             p.StandardInput.WriteLine()
-            Assert.IsTrue(p.WaitForExit(20000))
+            Assert.IsTrue(p.WaitForExit(20000), "the program should end after Enter")
+            Assert.AreEqual(0, p.ExitCode, p.StandardError.ReadToEnd())
             StringAssert.StartsWith(p.StandardOutput.ReadToEnd(), "ID: 1, Date received: ")
         End Using
     End Sub
