@@ -21,7 +21,7 @@ Imports System.ComponentModel
 
     End Sub
 
-    Public Sub LoadDocument(ByVal filneName As String)
+    Public Sub LoadDocument(ByVal fileName As String)
 
     End Sub
 

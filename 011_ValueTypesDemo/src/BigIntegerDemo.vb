@@ -1,9 +1,9 @@
 Imports System.Numerics
 Module BigIntegerDemo
-    Sub BigIntergerDemoSub()
+    Sub BigIntegerDemoSub()
         Dim bi1 As New BigInteger()
         bi1 = CByte(0)
-        bi1 = CLng(Long.MaxValue)
+        bi1 = Long.MaxValue
         ' The fraction is dropped, so bi2 holds 123456.
         Dim bi2 As New BigInteger(123456.789)
         Dim bi3 As New BigInteger()
@@ -14,7 +14,7 @@ Module BigIntegerDemo
         Dim sum As BigInteger = BigInteger.Add(bi1, bi2)
         Dim difference As BigInteger = BigInteger.Subtract(bi1, bi2)
         ' Whole-number division truncates toward zero; a zero bi3 would throw.
-        Dim q As BigInteger = BigInteger.Divide(bi1, bi3)
+        Dim quotient As BigInteger = BigInteger.Divide(bi1, bi3)
         Dim product As BigInteger = BigInteger.Multiply(bi2, bi3)
         Dim power As BigInteger = BigInteger.Pow(bi2, 2)
         Dim logBase10 As Double = BigInteger.Log10(bi3)

@@ -37,8 +37,8 @@ Module Module1
 
         ' Beep takes hertz and milliseconds. It returns nonzero on success and zero on
         ' failure.
-        Dim z As Integer = NativeMethods.Beep(100, 100)
-        If z = 0 Then
+        Dim beepResult As Integer = NativeMethods.Beep(100, 100)
+        If beepResult = 0 Then
             ' A Declare statement marshals with SetLastError on, so this reads the code left
             ' by Beep. Read it before any other native call replaces it.
             Console.WriteLine(System.Runtime.InteropServices.Marshal.GetLastWin32Error)

@@ -121,9 +121,9 @@ Public Class BooksCollection
 
     Public Sub New(ByVal source As IEnumerable(Of Book))
 
-        For Each ItemSource In source
+        For Each item In source
 
-            Me.Add(ItemSource)
+            Me.Add(item)
 
         Next
 
