@@ -36,7 +36,7 @@ Public Class App
             Dim errorMsg As String = e.ExceptionObject.Message + e.ExceptionObject.StackTrace
             ' The text goes inside a double-quoted script string, so double quotes and CRLF pairs
             ' are rewritten to keep the script valid.
-            errorMsg = errorMsg.Replace(""""c, "'"c).Replace(Global.Microsoft.VisualBasic.ChrW(13) + Global.Microsoft.VisualBasic.ChrW(10), "\n")
+            errorMsg = errorMsg.Replace(""""c, "'"c).Replace(vbCrLf, "\n")
 
             HtmlPage.Window.Eval("throw new Error(""Unhandled Error in Silverlight 2 Application " & errorMsg & """);")
         Catch
