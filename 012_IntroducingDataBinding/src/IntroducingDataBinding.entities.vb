@@ -5,8 +5,6 @@ Imports System.Xml.Serialization
 
 ''' <summary>
 ''' There are no comments for Product in the schema.
-''' </summary>
-''' <summary>
 ''' IsReference lets the data contract serializer keep object identity, so cycles through the
 ''' navigation properties below are written once instead of looping.
 ''' </summary>

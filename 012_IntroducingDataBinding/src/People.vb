@@ -2,8 +2,6 @@ Imports System.Collections.ObjectModel
 
 ''' <summary>
 ''' Represents a collection of Person objects.
-''' </summary>
-''' <summary>
 ''' ObservableCollection raises CollectionChanged, so bound lists update on add and remove.
 ''' </summary>
 Public Class People

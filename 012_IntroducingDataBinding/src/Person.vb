@@ -1,7 +1,5 @@
 ''' <summary>
 ''' Represents a person.
-''' </summary>
-''' <summary>
 ''' Person has no change notification, so property edits made after binding do not refresh bound
 ''' controls.
 ''' </summary>
