@@ -148,7 +148,7 @@ Public Class Customer
     ''' setter assigns Nothing.
     ''' </summary>
     Public Sub New()
-        Me._Orders = Global.System.Data.Services.Client.DataServiceCollection.Create(Of Order)()
+        Me._Orders = New Global.System.Data.Services.Client.DataServiceCollection(Of Order)(Nothing, Global.System.Data.Services.Client.TrackingMode.None)
     End Sub
     
     ''' <summary>
@@ -468,7 +468,7 @@ Public Class Order
     ''' Order_Details starts as an empty collection rather than Nothing.
     ''' </summary>
     Public Sub New()
-        Me._Order_Details = Global.System.Data.Services.Client.DataServiceCollection.Create(Of Order_Detail)()
+        Me._Order_Details = New Global.System.Data.Services.Client.DataServiceCollection(Of Order_Detail)(Nothing, Global.System.Data.Services.Client.TrackingMode.None)
     End Sub
     
     ''' <summary>

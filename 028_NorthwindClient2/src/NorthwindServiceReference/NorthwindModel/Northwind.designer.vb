@@ -294,7 +294,7 @@ Namespace NorthwindServiceReference.NorthwindModel
                 Me.OnPropertyChanged("Orders")
             End Set
         End Property
-        Private _Orders As Global.System.Data.Services.Client.DataServiceCollection(Of Order) = Global.System.Data.Services.Client.DataServiceCollection.Create(Of Order)()
+        Private _Orders As Global.System.Data.Services.Client.DataServiceCollection(Of Order) = New Global.System.Data.Services.Client.DataServiceCollection(Of Order)(Nothing, Global.System.Data.Services.Client.TrackingMode.None)
         
         '''<summary>
         '''This event is raised when the value of the property is changed
@@ -678,7 +678,7 @@ Namespace NorthwindServiceReference.NorthwindModel
                 Me.OnPropertyChanged("Order_Details")
             End Set
         End Property
-        Private _Order_Details As Global.System.Data.Services.Client.DataServiceCollection(Of Order_Detail) = Global.System.Data.Services.Client.DataServiceCollection.Create(Of Order_Detail)()
+        Private _Order_Details As Global.System.Data.Services.Client.DataServiceCollection(Of Order_Detail) = New Global.System.Data.Services.Client.DataServiceCollection(Of Order_Detail)(Nothing, Global.System.Data.Services.Client.TrackingMode.None)
         
         '''<summary>
         '''This event is raised when the value of the property is changed
