@@ -102,9 +102,9 @@ namespace IntelliTraceSampleApp.My {
                 // The raw result is wrapped only when it is not null, so a null Windows object
                 // comes back as null instead of a shadow around nothing.
                 object result = m_privateType.InvokeStatic("get_Windows", new System.Type[0], new object[0]);
-                return ((MyWindows)((result == null) 
+                return ((result == null) 
                                 ? null 
-                                : MyWindows.AttachShadow(result)));
+                                : MyWindows.AttachShadow(result));
             }
         }
         
