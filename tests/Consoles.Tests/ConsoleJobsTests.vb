@@ -16,14 +16,7 @@ Public Class ConsoleJobsTests
 
     <TestMethod>
     Public Sub Structures_CountsConstructedOrdersAndShowsOrderInfo()
-        Using p = Start("Structures.exe")
-            CollectionAssert.AreEqual({"2", "Order info:"}, {p.StandardOutput.ReadLine(), p.StandardOutput.ReadLine()})
-            Assert.IsFalse(p.WaitForExit(500), "the program should wait for Enter")
-            p.StandardInput.WriteLine()
-            Assert.IsTrue(p.WaitForExit(20000), "the program should end after Enter")
-            Assert.AreEqual(0, p.ExitCode, p.StandardError.ReadToEnd())
-            StringAssert.StartsWith(p.StandardOutput.ReadToEnd(), "ID: 1, Date received: ")
-        End Using
+        StringAssert.StartsWith(ExpectLinesThenEnter(Start("Structures.exe"), "2", "Order info:"), "ID: 1, Date received: ")
     End Sub
 
     <TestMethod>

@@ -17,8 +17,11 @@ Module ConsoleRunner
         Return Process.Start(psi)
     End Function
 
-    ''' <summary>Reads the expected lines, checks the program still waits, then gives it Enter.</summary>
-    Sub ExpectLinesThenEnter(p As Process, ParamArray expected() As String)
+    ''' <summary>
+    ''' Reads the expected lines, checks the program still waits, then gives it Enter; returns what it
+    ''' printed after those lines.
+    ''' </summary>
+    Function ExpectLinesThenEnter(p As Process, ParamArray expected() As String) As String
         Using p
             For Each line In expected
                 Assert.AreEqual(line, p.StandardOutput.ReadLine())
@@ -27,7 +30,8 @@ Module ConsoleRunner
             p.StandardInput.WriteLine()
             Assert.IsTrue(p.WaitForExit(20000), "the program should end after Enter")
             Assert.AreEqual(0, p.ExitCode, p.StandardError.ReadToEnd())
+            Return p.StandardOutput.ReadToEnd()
         End Using
-    End Sub
+    End Function
 
 End Module
